@@ -66,6 +66,7 @@ Public Class frmParamOO4O
             Me.Close()
             Return
         End If
+        basOO4O.p_oraDb = Update_OO4O.basOO4O.p_oraDb
     End Sub
 
     '-------------------------------------------------------------------------------
