@@ -18,6 +18,7 @@ start)
     as_owner "$bin/initdb" -D "$data" -U postgres -E UTF8 --locale=C --auth-local=trust --auth-host=scram-sha-256 >/dev/null
     fresh=1
   fi
+  as_owner "$bin/pg_ctl" -D "$data" status >/dev/null ||
   as_owner "$bin/pg_ctl" -D "$data" -l "$data/server.log" -w start \
     -o "-p $port -k $data -c listen_addresses=127.0.0.1 -c shared_preload_libraries=pg_stat_statements" >/dev/null
   if [ -n "$fresh" ]; then
