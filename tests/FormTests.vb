@@ -36,6 +36,8 @@ Public MustInherit Class FormTests
                 If dialog Is Nothing Then Return
                 timer.Dispose()
                 answer(dialog)
+                ' A dialog that the answer left open would hold the test for ever.
+                If dialog.Visible Then dialog.Close()
                 answers -= 1
             End Sub
         timer.Start()

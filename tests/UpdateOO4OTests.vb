@@ -56,7 +56,7 @@ Public Class UpdateOO4OTests
     End Sub
 
     <Fact>
-    Public Sub QueryShowsTheRowFormatted()
+    Public Sub QueryShowsTheRowFormattedOrClearsTheBoxes()
         ResetEmp()
         Dim form As frmUpdateOO4O = Start(New frmUpdateOO4O)
         Assert.False(form.cmdUpdate.Enabled)
@@ -64,6 +64,10 @@ Public Class UpdateOO4OTests
         Assert.Equal({"7876", "ADAMS", "CLERK", "1987/05/23", "1100.00", "20"},
                      {form.txtEMPNO.Text, form.txtENAME.Text, form.txtJOB.Text, form.txtHIREDATE.Text, form.txtSAL.Text, form.txtDEPTNO.Text})
         Assert.True(form.cmdUpdate.Enabled)
+        Scalar("DELETE FROM scott.emp WHERE empno=@p0", 7876)
+        form.cmdQuery.PerformClick()
+        Assert.Equal("", String.Concat(form.txtEMPNO.Text, form.txtENAME.Text, form.txtJOB.Text, form.txtHIREDATE.Text, form.txtSAL.Text, form.txtDEPTNO.Text))
+        Assert.False(form.cmdUpdate.Enabled)
     End Sub
 
     <Fact>
