@@ -104,7 +104,7 @@ Public Class OraDynaset
         Finally
             transaction = Nothing
         End Try
-        ' The written row becomes the current row.
+        ' The written row, with its new identity, becomes the current row.
         If adding Then rows.Insert(position, buffer) Else rows(position) = buffer
         buffer = Nothing
     End Sub
