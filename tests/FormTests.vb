@@ -61,6 +61,11 @@ Public MustInherit Class FormTests
         Return form
     End Function
 
+    ' The six boxes in which the Select, Update and Parameter forms show a row.
+    Protected Shared Function Boxes(ByVal form As Form) As String()
+        Return {"txtEMPNO", "txtENAME", "txtJOB", "txtHIREDATE", "txtSAL", "txtDEPTNO"}.Select(Function(name) form.Controls(name).Text).ToArray()
+    End Function
+
     Protected Shared Sub Pump(ByVal done As Func(Of Boolean))
         Dim limit As Date = Date.Now.AddSeconds(30)
         Do Until done()

@@ -4,10 +4,6 @@ Imports Param_OO4O
 Public Class ParamOO4OTests
     Inherits FormTests
 
-    Private Function Boxes(ByVal form As frmParamOO4O) As String()
-        Return {form.txtEMPNO.Text, form.txtENAME.Text, form.txtJOB.Text, form.txtHIREDATE.Text, form.txtSAL.Text, form.txtDEPTNO.Text}
-    End Function
-
     ' Each Query binds :VAR afresh, so each path must have removed it.
     <Fact>
     Public Sub QueryBindsTheParameterOnEveryPath()

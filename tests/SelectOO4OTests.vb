@@ -21,8 +21,7 @@ Public Class SelectOO4OTests
         ResetEmp()
         Dim form As frmSelectOO4O = Start(New frmSelectOO4O)
         form.cmdQuery.PerformClick()
-        Assert.Equal({"7876", "ADAMS", "CLERK", "1987/05/23", "1100.00", "20"},
-                     {form.txtEMPNO.Text, form.txtENAME.Text, form.txtJOB.Text, form.txtHIREDATE.Text, form.txtSAL.Text, form.txtDEPTNO.Text})
+        Assert.Equal({"7876", "ADAMS", "CLERK", "1987/05/23", "1100.00", "20"}, Boxes(form))
         Assert.Empty(Messages)
     End Sub
 
@@ -36,7 +35,7 @@ Public Class SelectOO4OTests
         Assert.Equal("ADAMS", form.txtENAME.Text)
         Scalar("DELETE FROM scott.emp WHERE empno=@p0", 7876)
         form.cmdQuery.PerformClick()
-        Assert.Equal("", String.Concat(form.txtEMPNO.Text, form.txtENAME.Text, form.txtJOB.Text, form.txtHIREDATE.Text, form.txtSAL.Text, form.txtDEPTNO.Text))
+        Assert.Equal({"", "", "", "", "", ""}, Boxes(form))
         Assert.Single(Messages)
     End Sub
 

@@ -61,12 +61,11 @@ Public Class UpdateOO4OTests
         Dim form As frmUpdateOO4O = Start(New frmUpdateOO4O)
         Assert.False(form.cmdUpdate.Enabled)
         form.cmdQuery.PerformClick()
-        Assert.Equal({"7876", "ADAMS", "CLERK", "1987/05/23", "1100.00", "20"},
-                     {form.txtEMPNO.Text, form.txtENAME.Text, form.txtJOB.Text, form.txtHIREDATE.Text, form.txtSAL.Text, form.txtDEPTNO.Text})
+        Assert.Equal({"7876", "ADAMS", "CLERK", "1987/05/23", "1100.00", "20"}, Boxes(form))
         Assert.True(form.cmdUpdate.Enabled)
         Scalar("DELETE FROM scott.emp WHERE empno=@p0", 7876)
         form.cmdQuery.PerformClick()
-        Assert.Equal("", String.Concat(form.txtEMPNO.Text, form.txtENAME.Text, form.txtJOB.Text, form.txtHIREDATE.Text, form.txtSAL.Text, form.txtDEPTNO.Text))
+        Assert.Equal({"", "", "", "", "", ""}, Boxes(form))
         Assert.False(form.cmdUpdate.Enabled)
     End Sub
 
