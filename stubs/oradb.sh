@@ -7,7 +7,8 @@ here=$(cd "$(dirname "$0")" && pwd)
 bin=/usr/lib/postgresql/15/bin
 data=${OO4O_PGDATA:-/tmp/oo4o-pgdata}
 port=${OO4O_PGPORT:-15432}
-# initdb and postgres refuse root: run them as the postgres user when started as root.
+# initdb and postgres refuse root: run them as the postgres user when started as root. psql runs as the
+# caller, so it reads the .sql files wherever the checkout is, and logs on through the socket as postgres.
 as_owner() { if [ "$(id -u)" = 0 ]; then runuser -u postgres -- "$@"; else "$@"; fi; }
 case "${1:-}" in
 start)
@@ -22,7 +23,7 @@ start)
   as_owner "$bin/pg_ctl" -D "$data" -l "$data/server.log" -w start \
     -o "-p $port -k $data -c listen_addresses=127.0.0.1 -c shared_preload_libraries=pg_stat_statements" >/dev/null
   if [ -n "$fresh" ]; then
-    as_owner psql -q -v ON_ERROR_STOP=1 -h "$data" -p "$port" -U postgres -d postgres -f "$here/scott.sql"
+    psql -q -v ON_ERROR_STOP=1 -h "$data" -p "$port" -U postgres -d postgres -f "$here/scott.sql"
   fi ;;
 stop)
   as_owner "$bin/pg_ctl" -D "$data" -m fast -w stop >/dev/null ;;
