@@ -133,9 +133,9 @@ Partial Public Class frmDatasetOO4O
 
                 ' Create a table in an internal DataSet object that inherits the Oracle dynaset definition.
 
-                If _oraDyn.EOF = False Then
+                If _oraDyn.Fields.Count > 0 Then
 
-                    ' A table is added only when the query returns at least one row.
+                    ' A table with the query's columns is added even when no row returns.
                     .Add() ' Add a table if one does not already exist. This sample uses only one table. 
 
                     ' Add columns from the OraDynaset to the DataSet.
@@ -284,6 +284,9 @@ Partial Public Class frmDatasetOO4O
 
                             ' Writes the edited or new row to the database.
                             _oraDyn.Update() ' Save all changes.
+                            ' Closes this row's dynaset before the next row opens its own.
+                            _oraDyn.Close()
+                            _oraDyn = Nothing
 
                         ' Deleted rows throw on a current-value read, so RejectChanges above
                         ' restores the row before Item(0) is read.
@@ -322,8 +325,9 @@ Partial Public Class frmDatasetOO4O
                 ' Removes the parameter this click added, so the next click starts without it.
                 p_oraDb.Parameters.Remove("EMPNO")
 
-                ' Close the Oracle Objects for OLE (OO4O) dynaset.
+                ' Close the Oracle Objects for OLE (OO4O) dynaset that an error left open.
                 If Not _oraDyn Is Nothing Then
+                    _oraDyn.Close()
                     _oraDyn = Nothing
                 End If
                 ' The cursor is restored whether the update succeeded or failed.

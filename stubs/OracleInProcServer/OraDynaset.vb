@@ -109,6 +109,13 @@ Public Class OraDynaset
         buffer = Nothing
     End Sub
 
+    ' Drops the rows, and an Edit that Update did not write with its row lock.
+    Public Sub Close()
+        If transaction IsNot Nothing Then transaction.Rollback()
+        transaction = Nothing
+        rows.Clear()
+    End Sub
+
     Friend Property Value(ByVal index As Integer) As Object
         Get
             Return If(buffer, rows(position))(first + index)
