@@ -20,7 +20,7 @@ Partial Class frmLogonOO4O
     Friend WithEvents optVB As System.Windows.Forms.RadioButton
     Friend WithEvents cmdLogon As System.Windows.Forms.Button
     Friend WithEvents optOracle As System.Windows.Forms.RadioButton
-    Friend WithEvents RadioButton1 As System.Windows.Forms.RadioButton
+    Friend WithEvents optNoReFetch As System.Windows.Forms.RadioButton
     Friend WithEvents txtPasswd As System.Windows.Forms.TextBox
 
     Friend WithEvents txtService As System.Windows.Forms.TextBox
@@ -41,7 +41,7 @@ Partial Class frmLogonOO4O
         Me.cmdCancel = New System.Windows.Forms.Button
         Me.cmdOption = New System.Windows.Forms.Button
         Me.grpMode = New System.Windows.Forms.GroupBox
-        Me.RadioButton1 = New System.Windows.Forms.RadioButton
+        Me.optNoReFetch = New System.Windows.Forms.RadioButton
         Me.optOracle = New System.Windows.Forms.RadioButton
         Me.optVB = New System.Windows.Forms.RadioButton
         Me.chkNoWait = New System.Windows.Forms.CheckBox
@@ -129,7 +129,7 @@ Partial Class frmLogonOO4O
         '
         'grpMode
         '
-        Me.grpMode.Controls.AddRange(New System.Windows.Forms.Control() {Me.RadioButton1, Me.optOracle, Me.optVB})
+        Me.grpMode.Controls.AddRange(New System.Windows.Forms.Control() {Me.optNoReFetch, Me.optOracle, Me.optVB})
         Me.grpMode.Location = New System.Drawing.Point(16, 160)
         Me.grpMode.Name = "grpMode"
         Me.grpMode.Size = New System.Drawing.Size(320, 56)
@@ -137,13 +137,13 @@ Partial Class frmLogonOO4O
         Me.grpMode.TabStop = False
         Me.grpMode.Text = "デフォルト値の扱い"
         '
-        'RadioButton1
+        'optNoReFetch
         '
-        Me.RadioButton1.Location = New System.Drawing.Point(214, 16)
-        Me.RadioButton1.Name = "RadioButton1"
-        Me.RadioButton1.Size = New System.Drawing.Size(88, 32)
-        Me.RadioButton1.TabIndex = 2
-        Me.RadioButton1.Text = "Oracle(NoReFetch)"
+        Me.optNoReFetch.Location = New System.Drawing.Point(214, 16)
+        Me.optNoReFetch.Name = "optNoReFetch"
+        Me.optNoReFetch.Size = New System.Drawing.Size(88, 32)
+        Me.optNoReFetch.TabIndex = 2
+        Me.optNoReFetch.Text = "Oracle(NoReFetch)"
         '
         'optOracle
         '

@@ -21,7 +21,7 @@ Public Class frmParamOO4O
     '-------------------------------------------------------------------------------
     ' フォームロード
     '-------------------------------------------------------------------------------
-    Private Sub frmParmOO4O_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmParamOO4O_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         '初期化
         txtParam.Text = "7876"

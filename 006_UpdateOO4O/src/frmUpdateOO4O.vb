@@ -24,7 +24,7 @@ Partial Public Class frmUpdateOO4O
       Application.Run(New frmUpdateOO4O)
    End Sub
 
-   Private Sub frmSelectOO4O_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+   Private Sub frmUpdateOO4O_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
       txtEMPNO.Text = ""
       txtENAME.Text = ""
