@@ -129,7 +129,7 @@ Partial Public Class frmDatasetOO4O
 
                 ' Read-only cursor type allows data to be viewed only.
 
-                _oraDyn = CType(p_oraDb.CreateDynaset(sSql, 4), OraDynaset)
+                _oraDyn = p_oraDb.CreateDynaset(sSql, rdoCreateDynasetConstants.ORADYN_READONLY)
 
                 ' Create a table in an internal DataSet object that inherits the Oracle dynaset definition.
 
@@ -186,8 +186,7 @@ Partial Public Class frmDatasetOO4O
 
                 ' Handle an error here.
                 sError = ErrorToString()
-                ' 48 shows the exclamation icon.
-                MsgBox(sError, 48, Me.Text)
+                MsgBox(sError, MsgBoxStyle.Exclamation, Me.Text)
 
             Finally
                 If _oraDyn IsNot Nothing Then
@@ -227,7 +226,7 @@ Partial Public Class frmDatasetOO4O
                 Me.Cursor = Cursors.WaitCursor
                 ' Define bind variables inside Oracle Objects for OLE (OO4O).
 
-                p_oraDb.Parameters.Add("EMPNO", 1, 1)
+                p_oraDb.Parameters.Add("EMPNO", 1, paramMode.ORAPARM_INPUT)
 
                 ' Evaluate each row of the DataSet object for modifications.
                 For Each dr In .Item(0).Rows
@@ -251,7 +250,7 @@ Partial Public Class frmDatasetOO4O
                             p_oraDb.Parameters("EMPNO").Value = dr.Item(0)
 
                             ' Read-write cursor type allows data to be updated or added.
-                            _oraDyn = CType(p_oraDb.CreateDynaset(sSql, 16), OraDynaset)
+                            _oraDyn = p_oraDb.CreateDynaset(sSql, rdoCreateDynasetConstants.ORADYN_ORAMODE)
 
                             ' A row with this EMPNO exists, so it is edited, even if the grid
                             ' row was Added. Field 0 is the key and is set only on insert.
@@ -318,7 +317,7 @@ Partial Public Class frmDatasetOO4O
 
                 ' Handle an error here.
                 sError = ErrorToString()
-                MsgBox(sError, 48, Me.Text)
+                MsgBox(sError, MsgBoxStyle.Exclamation, Me.Text)
 
             Finally
 

@@ -73,7 +73,7 @@ Public Class frmSelectOO4O
         Try
 
             Cursor = Cursors.WaitCursor
-            dynSet = p_oraDb.CreateDynaset(strSQL, 4)
+            dynSet = p_oraDb.CreateDynaset(strSQL, OracleInProcServer.rdoCreateDynasetConstants.ORADYN_READONLY)
 
             If Not dynSet.EOF Then
                 ' Only the first row is shown; e.g. EMPNO 42 gives "0042", SAL 800 gives "800.00".

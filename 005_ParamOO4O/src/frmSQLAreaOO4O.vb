@@ -48,7 +48,7 @@ Public Class frmSQLAreaOO4O
 
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
-            rsSQLArea = p_oraDb.CreateDynaset(strSQL, 4)
+            rsSQLArea = p_oraDb.CreateDynaset(strSQL, OracleInProcServer.rdoCreateDynasetConstants.ORADYN_READONLY)
 
             ' A failed CreateDynaset keeps the old text; a failure while reading leaves the box
             ' empty.

@@ -69,7 +69,7 @@ Partial Public Class frmUpdateOO4O
          Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
          cmdUpdate.Enabled = False
 
-         OraDynaset = p_oraDb.CreateDynaset(strSQL, 4)    'Read Only.
+         OraDynaset = p_oraDb.CreateDynaset(strSQL, OracleInProcServer.rdoCreateDynasetConstants.ORADYN_READONLY)
 
          With OraDynaset
             If Not .EOF Then
@@ -118,7 +118,7 @@ Partial Public Class frmUpdateOO4O
          Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
          cmdUpdate.Enabled = False
 
-         OraDynaset = p_oraDb.CreateDynaset(strSQL, 16)
+         OraDynaset = p_oraDb.CreateDynaset(strSQL, OracleInProcServer.rdoCreateDynasetConstants.ORADYN_ORAMODE)
          ' Because Update needs a row from the query, the insert branch runs only if that row is
          ' gone by the time of the write.
          If Not OraDynaset.EOF Then
