@@ -287,7 +287,7 @@ Partial Public Class frmDatasetOO4O
                             _oraDyn.Close()
                             _oraDyn = Nothing
 
-                        ' Deleted rows throw on a current-value read, so RejectChanges above
+                        ' Deleted rows throw on a current-value read, so RejectChanges below
                         ' restores the row before Item(0) is read.
                         Case DataRowState.Deleted
 
